@@ -8,23 +8,19 @@ Public Class Form1Tests
     Private form As I7k_ao.Form1
     Private standIn As Process
 
-    ' Starts the module stand-in with that many channels (none: no module), then the form.
-    Private Sub StartForm(Optional iChannels As Integer = 0)
-        If iChannels > 0 Then
-            standIn = Process.Start(New ProcessStartInfo("mono", "I7000.exe 1 " & iChannels) With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
-            standIn.StandardOutput.ReadLine()
-        End If
+    ' Starts the module stand-in at address 1 with that many channels, then the form.
+    Private Sub StartForm(iChannels As Integer)
+        standIn = Process.Start(New ProcessStartInfo("mono", "I7000.exe 1 " & iChannels) With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+        standIn.StandardOutput.ReadLine()
         form = New I7k_ao.Form1()
         form.Show()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         form.Dispose()
-        If standIn IsNot Nothing Then
-            standIn.Kill()
-            standIn.WaitForExit()
-            Threading.SpinWait.SpinUntil(Function() Not File.Exists("/dev/ttyACM0"), 5000)
-        End If
+        standIn.Kill()
+        standIn.WaitForExit()
+        Threading.SpinWait.SpinUntil(Function() Not File.Exists("/dev/ttyACM0"), 5000)
     End Sub
 
     Private Function Find(Of T As Control)(sName As String) As T
