@@ -59,6 +59,14 @@ Public Class Form1
         btnOpenCom.Enabled = True
     End Sub
     '------------------------------------End close com port----------------'
+    '--------------------------Close com port when the form closes----------------------'
+    Private Sub Form1_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        'Close UART if it is still open
+        If btnCloseCom.Enabled Then
+            UART.Close(hPort)
+        End If
+    End Sub
+    '------------------------------------End close com port when the form closes----------------'
     '--------------------Write data to module-----------------------'
     Private Sub btnWriteData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWriteData.Click
         ' Write channel and total channel come from separate boxes; non-numeric text throws in

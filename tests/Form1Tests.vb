@@ -86,6 +86,11 @@ Public Class Form1Tests
         Click("btnCloseCom")
         Assert.False(Find(Of Button)("btnCloseCom").Enabled)
         Assert.True(Find(Of Button)("btnOpenCom").Enabled)
+        ' Closing the form with the port open closes the port too: no file of this process is left on it.
+        Click("btnOpenCom")
+        form.Close()
+        Dim holders As Process = Process.Start(New ProcessStartInfo("find", "-L /proc/" & Process.GetCurrentProcess().Id & "/fd -samefile /dev/ttyACM0") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Assert.Equal("", holders.StandardOutput.ReadToEnd())
     End Sub
 
     <Theory>
