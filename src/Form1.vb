@@ -33,7 +33,7 @@ Public Class Form1
     End Sub
     '-------------------------End Initialization----------------------'
     '----------------------------------Open Com port----------------------'
-    Private Sub btnOpenCom_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenCom.Click
+    Private Sub btnOpenCom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenCom.Click
         'Open UART
         hPort = UART.Open(cmbComPort.Text + "," + txtBaudRate.Text)
         'Check Open UART
